@@ -48,7 +48,7 @@ Public Class excelappdform
                 vcount = 1
                 For Each filedir In filearray
                     Dim wb As Excel.Workbook
-                    wb = vexcel.Workbooks.Open(directory.Text + "\" + filedir.ToString)
+                    wb = vexcel.Workbooks.Open(directory.Text + "\" + filedir.Name)
                     ws = wb.Worksheets.Item(1)
                     ' Next free row is the used row count plus one, so a 10-row block lands at
                     ' A11. An empty sheet still reports one used row, so the first block starts at
