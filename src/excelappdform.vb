@@ -28,7 +28,7 @@ Public Class excelappdform
 
     Private Sub append_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles append.Click
         ' Blocks a second click while Excel is busy; every branch below falls through to re-enable
-        ' it.
+        ' it, and a failed append re-enables it on its way out.
         append.Enabled = False
         If Not Trim(directory.Text) = "" Then
             If Not Dir(directory.Text, FileAttribute.Directory) = "" Then
@@ -43,25 +43,34 @@ Public Class excelappdform
 
                 ' Lets SaveAs overwrite an existing out.xls without asking.
                 vexcel.DisplayAlerts = False
-                nb = vexcel.Workbooks.Add
-                nws = nb.Worksheets.Add
-                vcount = 1
-                For Each filedir In filearray
-                    Dim wb As Excel.Workbook
-                    wb = vexcel.Workbooks.Open(directory.Text + "\" + filedir.Name)
-                    ws = wb.Worksheets.Item(1)
-                    ' Next free row is the used row count plus one, so a 10-row block lands at
-                    ' A11. An empty sheet still reports one used row, so the first block starts at
-                    ' A2.
-                    vcount = nws.UsedRange.Rows.Count + 1
-                    ' The copy starts at A1, so leading blank rows and columns are kept.
-                    ws.Cells.Range("A1", ws.Cells.SpecialCells(Excel.XlCellType.xlCellTypeLastCell)).Copy(nws.Cells.Range("A" + vcount.ToString))
-                    wb.Close(False)
-                Next
-                nws.Cells.Range("A1", nws.Cells.SpecialCells(Excel.XlCellType.xlCellTypeLastCell)).Columns.AutoFit()
-                nb.SaveAs(directory.Text + "\out.xls")
-                nb.Close(False)
-                vexcel.Quit()
+                Try
+                    nb = vexcel.Workbooks.Add
+                    nws = nb.Worksheets.Add
+                    vcount = 1
+                    For Each filedir In filearray
+                        ' An out.xls left by an earlier append is not appended again.
+                        If LCase(filedir.Name) = "out.xls" Then Continue For
+                        Dim wb As Excel.Workbook
+                        wb = vexcel.Workbooks.Open(directory.Text + "\" + filedir.Name)
+                        ws = wb.Worksheets.Item(1)
+                        ' Next free row is the one under the used range, which starts at its first
+                        ' used row: a 10-row block at A2 puts the next at A12. An empty sheet still
+                        ' reports A1 as used, so the first block starts at A2.
+                        vcount = nws.UsedRange.Row + nws.UsedRange.Rows.Count
+                        ' The copy starts at A1, so leading blank rows and columns are kept.
+                        ws.Cells.Range("A1", ws.Cells.SpecialCells(Excel.XlCellType.xlCellTypeLastCell)).Copy(nws.Cells.Range("A" + vcount.ToString))
+                        wb.Close(False)
+                    Next
+                    nws.Cells.Range("A1", nws.Cells.SpecialCells(Excel.XlCellType.xlCellTypeLastCell)).Columns.AutoFit()
+                    nb.SaveAs(directory.Text + "\out.xls")
+                    nb.Close(False)
+                Catch
+                    append.Enabled = True
+                    Throw
+                Finally
+                    ' Quit also closes, unsaved, any workbook that a failed file left open.
+                    vexcel.Quit()
+                End Try
                 vexcel = Nothing
                 MsgBox("All Done.")
             Else

@@ -29,6 +29,8 @@ Public Class AppendTests
             main.directory.Text = folder
             Assert.Equal("All Done.", BoxText(AddressOf main.append.PerformClick))
             Assert.True(main.append.Enabled)
+            ' A second append on the same folder leaves its earlier out.xls out.
+            Assert.Equal("All Done.", BoxText(AddressOf main.append.PerformClick))
         End Using
         Dim sheet = New HSSFWorkbook(IO.File.OpenRead(IO.Path.Combine(folder, "out.xls"))).GetSheetAt(0)
         Assert.Null(sheet.GetRow(0))

@@ -89,12 +89,20 @@ Public Class Worksheet
         End Get
     End Property
 
-    ' Spans from A1 to the last used cell, so that Rows.Count is the last used row's number,
-    ' and 1 on an empty sheet.
+    ' Spans from the first used row and column to the last used cell; A1 on an empty sheet.
     Public ReadOnly Property UsedRange As Range
         Get
             Dim last As Range = Cells.SpecialCells(XlCellType.xlCellTypeLastCell)
-            Return New Range(sheet, 0, 0, last.firstRow, last.firstColumn)
+            Dim row As Integer = last.firstRow, column As Integer = last.firstColumn
+            Dim rows As IEnumerator = sheet.GetRowEnumerator()
+            While rows.MoveNext()
+                Dim used As IRow = rows.Current
+                If used.LastCellNum > 0 Then
+                    row = Math.Min(row, used.RowNum)
+                    column = Math.Min(column, used.FirstCellNum)
+                End If
+            End While
+            Return New Range(sheet, row, column, last.firstRow, last.firstColumn)
         End Get
     End Property
 End Class
@@ -112,6 +120,13 @@ Public Class Range
         Me.lastColumn = lastColumn
         Me.byRows = byRows
     End Sub
+
+    ' The number of the range's first row.
+    Public ReadOnly Property Row As Integer
+        Get
+            Return firstRow + 1
+        End Get
+    End Property
 
     ' The same cells, counted by row.
     Public ReadOnly Property Rows As Range
