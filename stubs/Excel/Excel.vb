@@ -89,20 +89,9 @@ Public Class Worksheet
         End Get
     End Property
 
-    ' Spans from the first used row and column to the last used cell; A1 on an empty sheet.
     Public ReadOnly Property UsedRange As Range
         Get
-            Dim last As Range = Cells.SpecialCells(XlCellType.xlCellTypeLastCell)
-            Dim row As Integer = last.firstRow, column As Integer = last.firstColumn
-            Dim rows As IEnumerator = sheet.GetRowEnumerator()
-            While rows.MoveNext()
-                Dim used As IRow = rows.Current
-                If used.LastCellNum > 0 Then
-                    row = Math.Min(row, used.RowNum)
-                    column = Math.Min(column, used.FirstCellNum)
-                End If
-            End While
-            Return New Range(sheet, row, column, last.firstRow, last.firstColumn)
+            Return Cells.UsedCells()
         End Get
     End Property
 End Class
@@ -161,18 +150,27 @@ Public Class Range
         Return New Range(sheet, firstRow + address.Row, firstColumn + address.Col, firstRow + address.Row, firstColumn + address.Col)
     End Function
 
-    ' The cell at the last used row and the last used column of the sheet; A1 on an empty sheet.
-    Public Function SpecialCells(Type As XlCellType) As Range
-        Dim row As Integer = 0, column As Integer = 0
+    ' From the first used row and column of the sheet to the last used row and column. On an
+    ' empty sheet top and left are never lowered, so the Min calls bring the range back to A1.
+    Friend Function UsedCells() As Range
+        Dim top As Integer = Integer.MaxValue, left As Integer = Integer.MaxValue, bottom As Integer = 0, right As Integer = 0
         Dim rows As IEnumerator = sheet.GetRowEnumerator()
         While rows.MoveNext()
             Dim used As IRow = rows.Current
             If used.LastCellNum > 0 Then
-                row = Math.Max(row, used.RowNum)
-                column = Math.Max(column, used.LastCellNum - 1)
+                top = Math.Min(top, used.RowNum)
+                left = Math.Min(left, used.FirstCellNum)
+                bottom = Math.Max(bottom, used.RowNum)
+                right = Math.Max(right, used.LastCellNum - 1)
             End If
         End While
-        Return New Range(sheet, row, column, row, column)
+        Return New Range(sheet, Math.Min(top, bottom), Math.Min(left, right), bottom, right)
+    End Function
+
+    ' The cell at the last used row and the last used column of the sheet; A1 on an empty sheet.
+    Public Function SpecialCells(Type As XlCellType) As Range
+        Dim used As Range = UsedCells()
+        Return New Range(sheet, used.lastRow, used.lastColumn, used.lastRow, used.lastColumn)
     End Function
 
     ' Puts each cell's value (a formula's result) at the same place from the destination's
